@@ -114,7 +114,6 @@ Partial Class ShutMyPC
         'ShutdownProgress
         '
         Me.ShutdownProgress.BackColor = System.Drawing.SystemColors.Control
-        Me.ShutdownProgress.ForeColor = System.Drawing.SystemColors.Control
         Me.ShutdownProgress.Location = New System.Drawing.Point(6, 80)
         Me.ShutdownProgress.Name = "ShutdownProgress"
         Me.ShutdownProgress.Size = New System.Drawing.Size(480, 23)
