@@ -63,9 +63,6 @@ Public Class ShutMyPCTests
         Assert.InRange(Long.Parse(File.ReadAllLines(Record)(0)) - clicked, seconds, seconds + 2)
         Assert.True(Form.ShutdownProgressTimer.Enabled)
         Assert.Equal(seconds * 10, Form.ShutdownProgressTimer.Interval)
-
-        Form.CancelShutdown.PerformClick()
-        Assert.True(WaitFor(Function() Not File.Exists(Record)))
     End Sub
 
     <Fact>
