@@ -25,9 +25,9 @@ Public Class ShutMyPCTests
         Form.Dispose()
     End Sub
 
-    ''' <summary>Runs the message loop until the condition holds, for 10 s at most.</summary>
-    Private Function WaitFor(condition As Func(Of Boolean)) As Boolean
-        Dim giveUp = DateTime.Now.AddSeconds(10)
+    ''' <summary>Runs the message loop until the condition holds, for 10 s at most unless told otherwise.</summary>
+    Private Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 10) As Boolean
+        Dim giveUp = DateTime.Now.AddSeconds(seconds)
         Do Until condition() OrElse DateTime.Now > giveUp
             Application.DoEvents()
             Thread.Sleep(50)
@@ -80,5 +80,28 @@ Public Class ShutMyPCTests
         Assert.Equal(0, Form.ShutdownProgress.Value)
         WaitFor(Function() False)
         Assert.Equal(0, Form.ShutdownProgress.Value)
+    End Sub
+
+    <Fact>
+    Public Sub SecondDelayButtonWhileOneIsPendingLeavesTheFirstAndItsPace()
+        Form.FiveMinutes.PerformClick()
+        Assert.True(WaitFor(Function() File.Exists(Record)))
+        Dim first = File.ReadAllLines(Record)
+
+        Form.OneMinute.PerformClick()
+        Assert.Equal(first, File.ReadAllLines(Record))
+        Assert.Equal(3000, Form.ShutdownProgressTimer.Interval)
+    End Sub
+
+    <Fact>
+    Public Sub BarStaysFullWhenTheShutdownIsAbortedOutside()
+        Form.OneMinute.PerformClick()
+        Assert.True(WaitFor(Function() File.Exists(Record)))
+        Process.Start("shutdown", "-a").WaitForExit()
+        Assert.False(File.Exists(Record))
+
+        Assert.True(WaitFor(Function() Form.ShutdownProgress.Value = 100, 70))
+        WaitFor(Function() False, 2)
+        Assert.Equal(100, Form.ShutdownProgress.Value)
     End Sub
 End Class
