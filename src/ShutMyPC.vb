@@ -31,7 +31,7 @@ Public Class ShutMyPC
         ShutdownProgressTimer.Interval = 6000
     End Sub
 
-    Private Sub ThirtyMinute_Click(sender As Object, e As EventArgs) Handles ThirtyMinutes.Click
+    Private Sub ThirtyMinutes_Click(sender As Object, e As EventArgs) Handles ThirtyMinutes.Click
         Using shutdown = Process.Start("shutdown", "-s -t 1800")
             shutdown.WaitForExit()
             If shutdown.ExitCode <> 0 Then Return
